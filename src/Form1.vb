@@ -14,7 +14,8 @@ Public Class Form1
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Any close, including the one on a failed load, ends the whole program.
-        Application.Exit()
+        ' Application.Exit raises FormClosing again; that close does not call it once more.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
 
     End Sub
 
