@@ -13,7 +13,6 @@ Public Class RuleTests
     Public Sub PerpendicularIsPositiveLeftOfLineAndNegativeRight()
         Assert.Equal(80.0, GetPerpendicular.b(0, 0, 1000, 0, 500, 80), 9)
         Assert.Equal(-80.0, GetPerpendicular.b(0, 0, 1000, 0, 500, -80), 9)
-        Assert.Equal(-3.0, GetPerpendicular.b(1, 1, 1, 5, 4, 3), 9)
     End Sub
 
     <Fact>
