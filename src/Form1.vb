@@ -213,8 +213,8 @@ Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Returns False at the first empty box and sets bytErr_no to 1, which selects the 未入力 message
-    ''' in strErr_mes.
+    ''' Returns False at the first empty or invalid box and sets bytErr_no to 1 (未入力) or 0 (不正な値),
+    ''' which selects the message in strErr_mes.
     ''' </summary>
     Private Function InputCheck() As Boolean
 
@@ -229,6 +229,7 @@ Public Class Form1
         If Val(TextBox1.Text) < 10 Then
             bytErr_no = 0           ''エラー番号
             TextBox1.Focus()
+            Return False            ''エラーがある場合は、【 False 】を返す
         End If
 
         If TextBox2.Text = "" Then
@@ -239,6 +240,7 @@ Public Class Form1
         If Val(TextBox2.Text) < 0 Then
             bytErr_no = 0           ''エラー番号
             TextBox2.Focus()
+            Return False            ''エラーがある場合は、【 False 】を返す
         End If
 
         If TextBox3.Text = "" Then
@@ -249,6 +251,7 @@ Public Class Form1
         If Val(TextBox3.Text) < 0 Then
             bytErr_no = 0           ''エラー番号
             TextBox3.Focus()
+            Return False            ''エラーがある場合は、【 False 】を返す
         End If
 
 

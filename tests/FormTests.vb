@@ -91,17 +91,22 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub EmptyFieldLeavesFileAsItWas()
-        WriteTemp("hp1 0 0" & vbCrLf & "hp2 1000 0" & vbCrLf & "hp3 500 80" & vbCrLf)
-        Dim before As String = File.ReadAllText("jwc_temp.txt")
-        Dim boxes As Integer = RunForm(Sub(form)
-                                           Fill(form)
-                                           form.TextBox3.Text = ""
-                                           form.Button1.PerformClick()
-                                           form.Button2.PerformClick()
-                                       End Sub)
-        Assert.Equal(1, boxes)
-        Assert.Equal(before, File.ReadAllText("jwc_temp.txt"))
+    Public Sub EmptyOrInvalidFieldLeavesFileAsItWas()
+        For Each wrong As Action(Of Form1) In {Sub(form As Form1) form.TextBox3.Text = "",
+                                               Sub(form As Form1) form.TextBox1.Text = "5",
+                                               Sub(form As Form1) form.TextBox2.Text = "-1",
+                                               Sub(form As Form1) form.TextBox3.Text = "-1"}
+            WriteTemp("hp1 0 0" & vbCrLf & "hp2 1000 0" & vbCrLf & "hp3 500 80" & vbCrLf)
+            Dim before As String = File.ReadAllText("jwc_temp.txt")
+            Dim boxes As Integer = RunForm(Sub(form)
+                                               Fill(form)
+                                               wrong(form)
+                                               form.Button1.PerformClick()
+                                               form.Button2.PerformClick()
+                                           End Sub)
+            Assert.Equal(1, boxes)
+            Assert.Equal(before, File.ReadAllText("jwc_temp.txt"))
+        Next
     End Sub
 
     <Fact>
