@@ -1,5 +1,5 @@
 Module Angle_Calc
-    Function a( _
+    Function LineAngle( _
                 ByVal dblKiten_X As Double, _
                 ByVal dblKiten_Y As Double, _
                 ByVal dblTarget_X As Double, _

@@ -38,14 +38,14 @@ Public Class Form1
         ey_end_SudanLineY = CDbl(CL.JwcTempData.SudtHeader.strHp(2, 2))    '02
         sx_start_perpendicularX = CDbl(CL.JwcTempData.SudtHeader.strHp(1, 3))    '03
         sy_start_perpendicularY = CDbl(CL.JwcTempData.SudtHeader.strHp(2, 3))    '03
-        bndoubleKakudo = Angle_Calc.a(sx_start_SudanLineX, sy_start_SudanLineY, ex_end_SudanLineX, ey_end_SudanLineY)    '角度算出
+        bndoubleKakudo = Angle_Calc.LineAngle(sx_start_SudanLineX, sy_start_SudanLineY, ex_end_SudanLineX, ey_end_SudanLineY)    '角度算出
         bndoubleDik = kyori.Kyori(sx_start_SudanLineX, sy_start_SudanLineY, ex_end_SudanLineX, ey_end_SudanLineY)       '距離算出
         bndoubleD0HIROHABA = Val(TextBox2.Text)       '額縁の幅
         bndoubleKAED0 = Val(TextBox1.Text)           '額縁Ｄ
         bndoubleDaH = Val(TextBox3.Text)              '額縁つばH
         ' The profile height is the distance from the third point to the start-end line, plus the
         ' flange height H. The sign is dropped, so the point may lie on either side.
-        bndoubleHIROHABA = Math.Abs(GetPerpendicular.b(sx_start_SudanLineX, sy_start_SudanLineY, ex_end_SudanLineX, ey_end_SudanLineY, sx_start_perpendicularX, sy_start_perpendicularY)) + bndoubleDaH
+        bndoubleHIROHABA = Math.Abs(GetPerpendicular.Distance(sx_start_SudanLineX, sy_start_SudanLineY, ex_end_SudanLineX, ey_end_SudanLineY, sx_start_perpendicularX, sy_start_perpendicularY)) + bndoubleDaH
         ' The left profile is a closed outline in five points. For example, start (0,0), width 10,
         ' depth 20 and height 105 give (-10,0), (-10,105), (-30,105), (-30,0) and back to (-10,0).
         arr_lin_data_02.Add(sx_start_SudanLineX - bndoubleD0HIROHABA)

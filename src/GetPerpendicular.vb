@@ -3,7 +3,7 @@ Module GetPerpendicular
     ''' The signed distance from the target point to the line through the start and end points:
     ''' positive when the target lies to the left of the direction from start to end.
     ''' </summary>
-    Function b( _
+    Function Distance( _
                 ByVal dblStart_X As Double, _
                 ByVal dblStart_Y As Double, _
                 ByVal dblEnd_X As Double, _

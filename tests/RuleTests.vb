@@ -2,17 +2,17 @@ Public Class RuleTests
 
     <Fact>
     Public Sub AngleLeftOfReferenceAndOnVerticalLine()
-        Assert.Equal(135.0, Angle_Calc.a(0, 0, -1, 1), 9)
-        Assert.Equal(-135.0, Angle_Calc.a(0, 0, -1, -1), 9)
-        Assert.Equal(180.0, Angle_Calc.a(0, 0, -1, 0), 9)
-        Assert.Equal(90.0, Angle_Calc.a(5, 5, 5, 9), 9)
-        Assert.Equal(-90.0, Angle_Calc.a(5, 5, 5, 1), 9)
+        Assert.Equal(135.0, Angle_Calc.LineAngle(0, 0, -1, 1), 9)
+        Assert.Equal(-135.0, Angle_Calc.LineAngle(0, 0, -1, -1), 9)
+        Assert.Equal(180.0, Angle_Calc.LineAngle(0, 0, -1, 0), 9)
+        Assert.Equal(90.0, Angle_Calc.LineAngle(5, 5, 5, 9), 9)
+        Assert.Equal(-90.0, Angle_Calc.LineAngle(5, 5, 5, 1), 9)
     End Sub
 
     <Fact>
     Public Sub PerpendicularIsPositiveLeftOfLineAndNegativeRight()
-        Assert.Equal(80.0, GetPerpendicular.b(0, 0, 1000, 0, 500, 80), 9)
-        Assert.Equal(-80.0, GetPerpendicular.b(0, 0, 1000, 0, 500, -80), 9)
+        Assert.Equal(80.0, GetPerpendicular.Distance(0, 0, 1000, 0, 500, 80), 9)
+        Assert.Equal(-80.0, GetPerpendicular.Distance(0, 0, 1000, 0, 500, -80), 9)
     End Sub
 
     <Fact>
