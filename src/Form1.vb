@@ -6,7 +6,7 @@ Public Class Form1
     Dim intGlayScale As Integer
     Dim strProFoldName, strOutPutFoldName As String
 
-    Dim blnColorCahngeMode As Boolean
+    Dim blnColorChangeMode As Boolean
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Me.Close()
@@ -133,7 +133,7 @@ Public Class Form1
         ' own shade. Otherwise they keep the system text colour.
         If JwwColor.GetColor Then
 
-            blnColorCahngeMode = True
+            blnColorChangeMode = True
 
             Dim sColor As String() = ColorName(JwwColor.JwwColorType.strColor01)
             Working_Array.ColorType(1) = Color.FromArgb(sColor(0), sColor(1), sColor(2))
@@ -168,7 +168,7 @@ Public Class Form1
 
         Else
 
-            blnColorCahngeMode = False
+            blnColorChangeMode = False
 
         End If
 
@@ -184,7 +184,7 @@ Public Class Form1
         ' The background is always set, so each colour is shown against the drawing background.
         DirectCast(sender, ComboBox).BackColor = Working_Array.BackColorType
 
-        If blnColorCahngeMode Then
+        If blnColorChangeMode Then
             ' List index n shows ColorType(n + 1), so 補助色 at index 8 uses ColorType(9).
             DirectCast(sender, ComboBox).ForeColor = Working_Array.ColorType(DirectCast(sender, ComboBox).SelectedIndex + 1)
         End If
