@@ -19,7 +19,7 @@ Module Angle_Calc
             End Select
         Else
             ang = CDbl(CDec(Math.Atan(CDbl((CDec(dblTarget_Y) - CDec(dblKiten_Y)) / _
-                            (CDec(dblTarget_X) - CDec(dblKiten_X)))) * 180 / CDbl(CDec(pi))))
+                            (CDec(dblTarget_X) - CDec(dblKiten_X)))) * 180 / pi))
             ' Atan only spans -90 to 90, so targets left of the reference shift by 180: dx=-1,
             ' dy=1 gives -45+180=135; dy=0 gives 180.
             Select Case (CDec(dblTarget_X) - CDec(dblKiten_X))
