@@ -127,8 +127,6 @@ Public Class Form1
             Exit Sub
         End If
 
-        Dim intGlayScale As Integer
-
         ' If the program's colour settings can be read, the colour lists show each colour in its
         ' own shade. Otherwise they keep the system text colour.
         If JwwColor.GetColor Then
@@ -172,7 +170,7 @@ Public Class Form1
 
         End If
 
-        ' The default grey setting is read as hex, so "A" gives 10 and reads strHs(11).
+        ' The current layer group is read as hex, so "A" gives 10 and reads its scale, strHs(11).
         intGlayScale = CInt(CL.JwcTempData.SudtHeader.strHs(CInt(CDbl("&H" & CL.JwcTempData.SudtHeader.strDefGlay) + 1)))
 
         Call Load_Setting()
